@@ -89,7 +89,7 @@ Public Module mdlGenerales
     End Sub
 
     Public Sub limpiarMensajeroDeError(contenedor As Control, mensajero As ErrorProvider)
-        For Each control In Controles(contenedor)
+        For Each control In Controles(contenedor).Where(AddressOf EsDeCaptura)
             mensajero.SetError(control, "")
         Next
     End Sub

@@ -45,6 +45,13 @@ Public Class Sesion
         End Using
     End Function
 
+    ''' <summary>A letter of the user approved through the start's action APROBAR; its nid.</summary>
+    Public Function CartaAprobada(usuario As String) As String
+        Dim nid = CartaConfirmada(usuario)
+        Abrir(usuario, nid, "APROBAR").Close()
+        Return nid
+    End Function
+
     Private Sub reloj_Tick(sender As Object, e As EventArgs) Handles reloj.Tick
         For Each forma In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToArray()
             Dim dialogo = TryCast(forma, Dialog1)
