@@ -10,8 +10,10 @@ Namespace Infragistics.Win.Misc
     Public Class UltraButton
         Inherits Button
 
-        Public Sub New()
-            Padding = New Padding(0)
+        ' Mono draws no caption on a button smaller than its font's line, so the caption is drawn here.
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoClipping)
         End Sub
     End Class
 
