@@ -75,9 +75,11 @@ Public Module mdlGenerales
     ''' <summary>Empties the input controls, takes their locks off, and empties the attachment list.</summary>
     Public Sub limpiarControles(contenedor As Control)
         For Each control In Controles(contenedor)
-            If TypeOf control Is TextBoxBase Then CType(control, TextBoxBase).ReadOnly = False
+            If TypeOf control Is TextBoxBase Then
+                CType(control, TextBoxBase).ReadOnly = False
+                control.Text = ""
+            End If
             If TypeOf control Is Infragistics.Win.UltraWinGrid.UltraCombo Then CType(control, Infragistics.Win.UltraWinGrid.UltraCombo).ReadOnly = False
-            If TypeOf control Is TextBoxBase Then control.Text = ""
             If TypeOf control Is ComboBox Then CType(control, ComboBox).SelectedIndex = -1
             If TypeOf control Is ucArchivos Then CType(control, ucArchivos).agregarArchivos(Nothing)
         Next

@@ -19,6 +19,12 @@ Namespace WSEDIV2ControlEJB
             End Using
         End Function
 
+        Private Sub Guardar(datos As DatosControlEJB)
+            Using escritor = File.Create(Archivo)
+                serializador.Serialize(escritor, datos)
+            End Using
+        End Sub
+
         ''' <summary>
         ''' Loads the data, checks the document and its cipher (the write key), applies the change and
         ''' stores the data when the change is accepted.
@@ -27,9 +33,7 @@ Namespace WSEDIV2ControlEJB
             Dim datos = Leer()
             Dim documento = datos.documentos.Find(Function(d) d.nid = nid)
             If documento Is Nothing OrElse Not CifradoValido(nid, datos.mensajes.CifradoDocumento, cifrado) OrElse Not cambio(datos, documento) Then Return False
-            Using escritor = File.Create(Archivo)
-                serializador.Serialize(escritor, datos)
-            End Using
+            Guardar(datos)
             Return True
         End Function
 
@@ -101,9 +105,7 @@ Namespace WSEDIV2ControlEJB
             documento.nidusuario_asignado = usuario.nidusuario
             Incidencia(documento, usuario, "Creado " & documento.codigo_de_documento)
             datos.documentos.Add(documento)
-            Using escritor = File.Create(Archivo)
-                serializador.Serialize(escritor, datos)
-            End Using
+            Guardar(datos)
             Return documento
         End Function
 
