@@ -60,8 +60,8 @@ Public Class DefaultForm
             gobjEJBDocumento.nid = creado.nid
             gobjEJBDocumento.codigo_de_documento = creado.codigo_de_documento
             gobjEJBDocumento.estado_documento = creado.estado_documento
-        Else
-            WS_WSEDIV2ControlEJB.DocumentoAsignar(gobjEJBDocumento.nid, asignado, Cifrado())
+        ElseIf WS_WSEDIV2ControlEJB.DocumentoAsignar(gobjEJBDocumento.nid, asignado, Cifrado()) Then
+            gobjEJBDocumento.nidusuario_asignado = asignado.nidusuario
         End If
     End Sub
 

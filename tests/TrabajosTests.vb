@@ -79,7 +79,9 @@ Public Class TrabajosTests
                 forma.buscaPatente.PerformClick()
                 forma.txtNota.Text = "CON CONSTANCIA"
                 forma.UltraTabControl1.SelectedTab = forma.UltraTabPageControl3
-                forma.UcArchivos1.btnAgregar.PerformClick()
+                Dim boton = forma.UcArchivos1.btnAgregar
+                Assert.True(forma.UltraTabPageControl3.ClientRectangle.Contains(forma.UltraTabPageControl3.RectangleToClient(boton.RectangleToScreen(boton.ClientRectangle))))
+                boton.PerformClick()
                 forma.BarraSuperior1.tlbarBtnGrabar.PerformClick()
                 nid = forma.gobjEJBDocumento.nid
             End Using
@@ -182,8 +184,11 @@ Public Class TrabajosTests
     Public Sub AccionAutoasignarDaLaCartaAlUsuario()
         Using sesion As New Sesion
             Dim nid = sesion.CartaConfirmada("1")
-            sesion.Abrir("2", nid, "AUTOASIGNAR").Close()
-            Assert.Equal("2", sesion.Letra(nid).nidusuario_asignado)
+            Using forma = sesion.Abrir("2", nid, "AUTOASIGNAR")
+                Assert.Equal("2", sesion.Letra(nid).nidusuario_asignado)
+                forma.BarraSuperior1.tlbarBtnAprobar.PerformClick()
+            End Using
+            Assert.Equal("Aprobado", sesion.Letra(nid).descripcion_estado_documento)
         End Using
     End Sub
 

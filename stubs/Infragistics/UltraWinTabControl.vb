@@ -6,7 +6,26 @@ Namespace Infragistics.Win.UltraWinTabControl
         Inherits TabControl
         Implements ISupportInitialize
 
-        Public TabOrientation As UltraWinTabs.TabOrientation
+        Private _orientation As UltraWinTabs.TabOrientation
+
+        ' LeftTop (the only orientation): the tabs stand on the left.
+        Public Property TabOrientation As UltraWinTabs.TabOrientation
+            Get
+                Return _orientation
+            End Get
+            Set(value As UltraWinTabs.TabOrientation)
+                _orientation = value
+                Alignment = TabAlignment.Left
+            End Set
+        End Property
+
+        ' The pages take the control's height less a 1-pixel border, as the designer laid them out (180 in 182).
+        Public Overrides ReadOnly Property DisplayRectangle As Rectangle
+            Get
+                Return New Rectangle(MyBase.DisplayRectangle.X, 1, MyBase.DisplayRectangle.Width, Height - 2)
+            End Get
+        End Property
+
         Public TextOrientation As UltraWinTabs.TextOrientation
         Public ViewStyle As ViewStyle
         Public ReadOnly Property Tabs As New List(Of UltraTab)
