@@ -689,7 +689,7 @@ Public Class documentoCapitaniaNoAdeudo
 
                 End If
 
-                resultado = True
+                resultado = PAR_RespuestaServicio
             Else
 
                 gEstadoDocumentoActual = mdlGenerales.enumEstadoDeDocumento.ELABORADO

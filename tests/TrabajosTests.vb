@@ -40,6 +40,14 @@ Public Class TrabajosTests
             Assert.Contains("Documento creado con éxito, No olvide Firmar", sesion.Vistos)
             Assert.Equal({"1", "API-" & Now.ToString("yyMMdd") & "-0001", "Confirmado", "1001", "ESTRELLA DEL SUR", "Muelle Fiscal 2", "2026-12-20 08:00:00", "SIN ADEUDOS PENDIENTES"},
                          {carta.nid, carta.codigo_de_documento, carta.descripcion_estado_documento, carta.captcartanoadeudo.nidviaje, carta.captcartanoadeudo.nombrebuque, carta.captcartanoadeudo.muelle, carta.captcartanoadeudo.eta, carta.captcartanoadeudo.nota})
+            ' The service refuses the detail when the write key it holds differs from the form's.
+            Using forma = sesion.Abrir("1")
+                PAR_ControlMensajes.CifradoDocumento = "OTRA"
+                forma.buscaPatente.PerformClick()
+                forma.txtNota.Text = "SIN ADEUDOS PENDIENTES"
+                forma.BarraSuperior1.tlbarBtnGrabar.PerformClick()
+            End Using
+            Assert.Contains("Problemas al Crear el Documento, Verifique el Numero de Viaje", sesion.Vistos)
         End Using
     End Sub
 
