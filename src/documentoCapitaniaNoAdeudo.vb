@@ -767,7 +767,7 @@ Public Class documentoCapitaniaNoAdeudo
     ''' <summary>
     ''' Lets the list that opened this form show the new state of the letter.
     ''' </summary>
-    Private Sub documentoAduanaMultTraspaleo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub documentoCapitaniaNoAdeudo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Not (objParent Is Nothing) Then
             objParent.ejecutarConsulta()
         End If
@@ -777,7 +777,7 @@ Public Class documentoCapitaniaNoAdeudo
     ''' Load sets the type for this form and replaces any type Init stored before the form was
     ''' shown.
     ''' </summary>
-    Private Sub documentoAduanaMultTraspaleo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub documentoCapitaniaNoAdeudo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         gTipoDocumento = mdlGenerales.enumTipoDocumento.CAP_CARTANOADEUDO
     End Sub
 
@@ -846,7 +846,7 @@ Public Class documentoCapitaniaNoAdeudo
 
     End Sub
 
-    Private Sub txtVID_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtViaje.ValueChanged
+    Private Sub txtViaje_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtViaje.ValueChanged
     End Sub
 
     Private Sub txtmuelle_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmuelle.EnabledChanged
