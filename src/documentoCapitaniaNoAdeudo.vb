@@ -572,16 +572,16 @@ Public Class documentoCapitaniaNoAdeudo
                         End If
 
                     Catch ex As Exception
-                        MsgBox("Error en actualizacion de documento, verifique su conecxión de internet" & Chr(13) & Chr(10) & "Código:clDocumento(2)")
+                        MsgBox("Error en actualizacion de documento, verifique su conecxión de internet" & vbCrLf & "Código:clDocumento(2)")
 
                     End Try
 
                 Else
-                    MsgBox("Credenciales de validación de acceso no se pueden crear para enviar actualizacion" & Chr(13) & Chr(10) & "Código:clDocumento(2)")
+                    MsgBox("Credenciales de validación de acceso no se pueden crear para enviar actualizacion" & vbCrLf & "Código:clDocumento(2)")
                 End If
 
             Catch ex As Exception
-                MsgBox("Error en conversion de objetos" & Chr(13) & Chr(10) & "Código:clDocumento(2)")
+                MsgBox("Error en conversion de objetos" & vbCrLf & "Código:clDocumento(2)")
 
             End Try
 
