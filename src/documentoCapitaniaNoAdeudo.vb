@@ -348,16 +348,16 @@ Public Class documentoCapitaniaNoAdeudo
             objReporteCartaNoAdeudo.SetParameterValue("codigoDocumento", txtCodigo.Text)
             objReporteCartaNoAdeudo.SetParameterValue("fechaCreacion", dtpFechaDeCreacion.Value)
             objReporteCartaNoAdeudo.SetParameterValue("nombrebuque", txtBuque.Text)
-            objReporteCartaNoAdeudo.SetParameterValue("documento", (gobjEJBDocumento.nid))
-            objReporteCartaNoAdeudo.SetParameterValue("viaje", (txtViaje.Text))
+            objReporteCartaNoAdeudo.SetParameterValue("documento", gobjEJBDocumento.nid)
+            objReporteCartaNoAdeudo.SetParameterValue("viaje", txtViaje.Text)
             objReporteCartaNoAdeudo.SetParameterValue("consignatario", txtNaviera.Text)
             objReporteCartaNoAdeudo.SetParameterValue("nota", txtNota.Text)
             ' Upper-cased full name of the applicant, e.g. "ANA" & " " & "RUIZ" & " " & "SOTO".
-            encabezado = (gobjEJBDocumento.usuario_Solicitante.nombre.ToString().ToUpper() & " " & gobjEJBDocumento.usuario_Solicitante.apellido_Paterno.ToString().ToUpper() & " " & gobjEJBDocumento.usuario_Solicitante.apellido_Materno.ToString().ToUpper())
+            encabezado = gobjEJBDocumento.usuario_Solicitante.nombre.ToUpper() & " " & gobjEJBDocumento.usuario_Solicitante.apellido_Paterno.ToUpper() & " " & gobjEJBDocumento.usuario_Solicitante.apellido_Materno.ToUpper()
 
             objReporteCartaNoAdeudo.SetParameterValue("usuario", encabezado)
             objReporteCartaNoAdeudo.SetParameterValue("ExpedienteFirma", firmaReportes())
-            objReporteCartaNoAdeudo.SetParameterValue("empresaSolicitante", (gobjEJBDocumento.empresa_Solicitante.razon_Social.ToString().ToUpper()))
+            objReporteCartaNoAdeudo.SetParameterValue("empresaSolicitante", gobjEJBDocumento.empresa_Solicitante.razon_Social.ToUpper())
             objImpresionCartaNoadeudo.CrystalReportViewer1.ReportSource = objReporteCartaNoAdeudo
 
             ' Modeless, so the letter form stays usable while the preview is open.
@@ -640,7 +640,7 @@ Public Class documentoCapitaniaNoAdeudo
         Try
 
 
-            gobjEJBDocumento.tipodocumento = (gTipoDocumento)
+            gobjEJBDocumento.tipodocumento = gTipoDocumento
             gobjEJBDocumento.nidempresa = PAR_ValidaUsuario.nidempresa
             gobjEJBDocumento.nidusuario = PAR_ValidaUsuario.nidusuario
             ' The fixed "yyyy-MM-dd HH:mm:ss" form keeps the text independent of the user's
@@ -674,7 +674,7 @@ Public Class documentoCapitaniaNoAdeudo
                 mClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
                 mClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
 
-                PAR_CadenaCifrada = gobjEJBDocumento.nid.ToString()
+                PAR_CadenaCifrada = gobjEJBDocumento.nid
                 mClsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, PAR_CadenaCifrada)
                 PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
                 PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
