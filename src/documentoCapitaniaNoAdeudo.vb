@@ -206,7 +206,6 @@ Public Class documentoCapitaniaNoAdeudo
     ''' </summary>
     Public Sub Nuevo()
 
-        Dim estatus As Boolean = True
         gobjEJBDocumento = New MdlGeneralesEX.WSEDIV2ControlEJB.ClsDocumento
         If MdlGeneralesEX.mdlGenerales.validaPermisoDeCreacion(MdlGeneralesEX.mdlGenerales.enumTipoDocumento.CAPITANIA) Then
             gobjEJBDocumento.nidempresa = PAR_ValidaUsuario.nidempresa
@@ -224,12 +223,10 @@ Public Class documentoCapitaniaNoAdeudo
             habilitarDeshabilitarCaptura()
             Me.habilitaBotonesPorEstado(gEstadoDocumentoActual, Me.pTipoRolDocumento, gTipoDocumento, gobjEJBDocumento)
             buscaPatente.Enabled = True
-            estatus = True
         Else
 
 
             MsgBox("El Documento no debe ser creado por miembros de API")
-            estatus = False
         End If
 
         ' Runs in both branches, so the dock list is reloaded even when creation is refused.
@@ -244,7 +241,6 @@ Public Class documentoCapitaniaNoAdeudo
     ''' change succeeds.
     ''' </summary>
     Public Sub Aprobar()
-        Dim errores As String = ""
         Me.Cursor = Cursors.WaitCursor
         If validaDatos() Then
             If validaAutoAsignacion(False) Then
@@ -269,7 +265,7 @@ Public Class documentoCapitaniaNoAdeudo
                 MsgBox("El documento esta siendo operado por otro usuario")
             End If
         Else
-            MsgBox("El documento debe estar completo en su información, debe llenar todos los campos" & errores)
+            MsgBox("El documento debe estar completo en su información, debe llenar todos los campos")
         End If
 
         Me.Cursor = Cursors.Default
@@ -285,7 +281,6 @@ Public Class documentoCapitaniaNoAdeudo
     ''' other state nothing is sent, but the document is still reloaded.
     ''' </summary>
     Private Sub Guardar()
-        Dim errores As String = ""
         Me.Cursor = Cursors.WaitCursor
         If validaDatos() Then
             If gEstadoDocumentoActual = mdlGenerales.enumEstadoDeDocumento.NUEVO Then 'Si es un documento nuevo
@@ -312,7 +307,7 @@ Public Class documentoCapitaniaNoAdeudo
             obtenerDocumento(gobjEJBDocumento.nid)
             habilitaBotonesPorEstado(gEstadoDocumentoActual, Me.pTipoRolDocumento, gTipoDocumento, gobjEJBDocumento)
         Else
-            MsgBox("Debe llenar todos los campos " & errores)
+            MsgBox("Debe llenar todos los campos ")
         End If
 
         Me.Cursor = Cursors.Default
@@ -329,9 +324,6 @@ Public Class documentoCapitaniaNoAdeudo
     ''' message.
     ''' </summary>
     Public Sub imprimirDocumento()
-        Dim bloqueDeDatos As Boolean = False
-        Dim datosAduana As Byte() = Nothing
-
         Dim objImpresionCartaNoadeudo As FormaDeImpresion
         Dim encabezado As String
         Try
@@ -521,10 +513,7 @@ Public Class documentoCapitaniaNoAdeudo
     ''' </summary>
     Private Function actualizacionDeDocumento() As Boolean Implements MdlGeneralesEX.MFB.actualizacionDeDocumento
 
-        Dim resultado As Boolean = False
         Dim resultadoDoc As Boolean
-        Dim comentarioAntesDeFirmado As String = ""
-        Dim cadenaOriginal As String = ""
         Try
 
 
@@ -634,8 +623,6 @@ Public Class documentoCapitaniaNoAdeudo
 
         Dim resultadoDoc As Boolean
         Dim resultado As Boolean = False
-        Dim comentarioAntesDeFirmado As String = ""
-        Dim startFor As Integer = 0
         Dim cuenta_archivos As Integer = 0
         Try
 
@@ -670,9 +657,6 @@ Public Class documentoCapitaniaNoAdeudo
                 Dim PAR_CadenaCifrada As String = ""
 
                 Dim PAR_RespuestaServicio As String = ""
-                Dim mClsValidaUsuario As New MdlGeneralesEX.WSEDIV2ControlEJB.ClsValidaUsuario
-                mClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
-                mClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
 
                 PAR_CadenaCifrada = gobjEJBDocumento.nid
                 mClsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, PAR_CadenaCifrada)
@@ -721,9 +705,7 @@ Public Class documentoCapitaniaNoAdeudo
     ''' </summary>
     Public Sub obtenerDocumento(ByVal nid As Integer)
 
-        Dim objValidaUsuario As New MdlGeneralesEX.WSEDIV2ControlEJB.ClsValidaUsuario
         Dim PAR_ClsCifrado As New MdlGeneralesEX.WSEDIV2ControlEJB.ClsCifrado
-        Dim objAduanaMultiple As MdlGeneralesEX.WSEDIV2ControlEJB.AduanaMultipleDocumento
         Dim xEstado As MdlGeneralesEX.mdlGenerales.enumEstadoDeDocumento
         Try
             ' The dock catalog must be loaded before txtmuelle is set, because a DropDownList
@@ -732,7 +714,6 @@ Public Class documentoCapitaniaNoAdeudo
 
             ' Reads use the CifradoDocumentoPlaneacion key, not the one used for updates.
             PAR_ClsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumentoPlaneacion, nid)
-            objAduanaMultiple = New MdlGeneralesEX.WSEDIV2ControlEJB.AduanaMultipleDocumento
             PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
             PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
             gobjEJBDocumento = WS_WSEDIV2ControlEJB.DocumentoConsulta(nid, PAR_ClsValidaUsuario, PAR_ClsCifrado)
@@ -801,7 +782,7 @@ Public Class documentoCapitaniaNoAdeudo
             txtBuque.Text = myOp.nombreBuque
             txtETA.Value = myOp.fechaEta
             txtETF.Value = myOp.fechaEtf
-            Dim MyViajes(0) As MdlGeneralesEX.WSEDIV2ControlEJB.Viajes
+            Dim MyViajes() As MdlGeneralesEX.WSEDIV2ControlEJB.Viajes
             ' nidviaje must be numeric text, otherwise Convert.ToInt32 throws.
             MyViajes = WS_WSEDIV2ControlEJB.OperacionObtieneViaje(Convert.ToInt32(myOp.nidviaje.ToString()))
             If Not (MyViajes Is Nothing) Then
