@@ -484,10 +484,10 @@ Public Class documentoCapitaniaNoAdeudo
 
     ''' <summary>
     ''' Clears the old marks first, so corrected fields lose their icon. Returns True when the
-    ''' fields are valid, despite the variable name.
+    ''' fields are valid.
     ''' </summary>
     Private Function validaDatos() As Boolean
-        Dim errores As Boolean = False
+        Dim datosValidos As Boolean = False
         Dim errors As Int32 = 0
 
         ' Both calls clear the marks, so no old error mark stays on a control.
@@ -497,12 +497,12 @@ Public Class documentoCapitaniaNoAdeudo
         errors = ValidaCampos()
 
         If errors = 1 Then
-            errores = False
+            datosValidos = False
         Else
-            errores = True
+            datosValidos = True
         End If
 
-        Return errores
+        Return datosValidos
     End Function
 
     ''' <summary>
