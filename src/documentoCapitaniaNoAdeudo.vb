@@ -537,17 +537,15 @@ Public Class documentoCapitaniaNoAdeudo
             Dim res As String = ""
 
             Dim PAR_ClsCifrado As New MdlGeneralesEX.WSEDIV2ControlEJB.ClsCifrado
-            Dim PAR_CadenaCifrada As String = ""
 
             Try
                 PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
                 PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
                 If Not (PAR_ClsValidaUsuario Is Nothing) Then
                     Try
-                        PAR_CadenaCifrada = gobjEJBDocumento.nid
                         ' The document id travels encrypted with the CifradoDocumento key, next to
                         ' the user credentials.
-                        PAR_ClsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, PAR_CadenaCifrada)
+                        PAR_ClsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, gobjEJBDocumento.nid)
 
                         res = WS_WSEDIV2ControlEJB.captCartaNoAdeudoDocumento(gobjEJBDocumento.captcartanoadeudo, "U", PAR_ClsValidaUsuario, PAR_ClsCifrado)
                         Dim cuenta_archivos As Integer
@@ -654,12 +652,10 @@ Public Class documentoCapitaniaNoAdeudo
                 txtCodigo.Text = gobjEJBDocumento.codigo_de_documento
 
                 Dim mClsCifrado As New MdlGeneralesEX.WSEDIV2ControlEJB.ClsCifrado
-                Dim PAR_CadenaCifrada As String = ""
 
                 Dim PAR_RespuestaServicio As String = ""
 
-                PAR_CadenaCifrada = gobjEJBDocumento.nid
-                mClsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, PAR_CadenaCifrada)
+                mClsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, gobjEJBDocumento.nid)
                 PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
                 PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
                 gobjEJBDocumento.captcartanoadeudo.niddocumento = gobjEJBDocumento.nid
